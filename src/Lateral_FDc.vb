@@ -589,7 +589,7 @@ Public Class Lateral_FDc
         Displayflow.Show()
     End Sub
 
-    Private Sub Panel_labely_FDC2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel_labely_FDC2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel_labely_FDC2.Paint
         Dim fontdrawing As New Font("tahoma", 7, FontStyle.Regular)
         ' Both transforms are appended, rotation first, so the text runs bottom to top and is
         ' shifted 5 right and 100 down inside the 25 × 125 panel.

@@ -831,7 +831,6 @@ Public Class Displayflow
 
         Dim txt_X As String
         Dim cd, ci As Integer
-        Dim nointervals As Integer
 
         Dim displaycount As Integer
 
