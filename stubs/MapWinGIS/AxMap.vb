@@ -32,7 +32,8 @@ Namespace AxMapWinGIS
             Public Shapefile As Shapefile
             Public Visible As Boolean
             Public LineColor As Color = Color.Black
-            Public FillColor As Color = Color.White
+            ''' <summary>Polygons show as outlines until a fill colour is set.</summary>
+            Public FillColor As Color = Color.Transparent
             Public PointColor As Color = Color.Black
         End Class
 
