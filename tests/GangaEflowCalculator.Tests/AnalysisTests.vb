@@ -5,12 +5,13 @@ Public Class AnalysisTests
 
     ''' <summary>
     ''' Opens Displayflow on two years of 10 and then 20 m3/s: annual runoff 311.04 and 622.08
-    ''' MCM (30-day months), monthly volumes from 24.192 to 53.568 MCM (each month's own days).
+    ''' MCM (30-day months), monthly volumes from 24.192 to 53.568 MCM (each month's own days);
+    ''' missingMonth, if given, is marked missing.
     ''' </summary>
-    Private Shared Function OpenTwoYearRecord() As Displayflow
+    Private Shared Function OpenTwoYearRecord(Optional ByVal missingMonth As Integer = -1) As Displayflow
         Dim main As Mainform = Ui.StartMainform()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "ganga_two_years.txt")
-        IO.File.WriteAllLines(file, Enumerable.Range(0, 24).Select(Function(i) (200001 + (i \ 12) * 100 + i Mod 12).ToString() & vbTab & If(i < 12, "10", "20")))
+        IO.File.WriteAllLines(file, Enumerable.Range(0, 24).Select(Function(i) (200001 + (i \ 12) * 100 + i Mod 12).ToString() & vbTab & If(i = missingMonth, "-9.9", If(i < 12, "10", "20"))))
         main.dboption = 2
         main.Import_Data(file)
         Ui.Settle()
@@ -106,7 +107,7 @@ Public Class AnalysisTests
     <Fact>
     Public Sub DisplayTimeSeries_ChartsTheCheckedClassesModifiedFlowBesideTheNaturalFlow()
         Ui.Run(Sub()
-                   OpenTwoYearRecord()
+                   OpenTwoYearRecord(missingMonth:=3)
                    Dim main As Mainform = App.Forms.Mainform
                    Dim lateral As Lateral_FDc = CalculateEFR()
                    Dim captions = Ui.ClosingMessages(Sub() lateral.DisplayTSToolStripMenuItem.PerformClick())
@@ -121,7 +122,10 @@ Public Class AnalysisTests
                        Assert.True(App.Forms.modifiedFlow.Visible)
                        Assert.Equal(2, curves.Count)
                        Assert.Equal("Class " & radio.Text, curves(1).Label.Text)
-                       For i As Integer = 0 To 23
+                       Assert.Equal(24, curves(1).Points.Count)
+                       ' The missing month is left out of both lines.
+                       Assert.True(curves(0).Points(3).IsMissing And curves(1).Points(3).IsMissing)
+                       For Each i As Integer In Enumerable.Range(0, 24).Except({3})
                            Assert.Equal(main.DischargeSingle(i), curves(0).Points(i).Y, 3)
                            Assert.Equal(lateral.modifiedArranged(i), curves(1).Points(i).Y, 3)
                            Assert.True(curves(1).Points(i).Y <= curves(0).Points(i).Y)
