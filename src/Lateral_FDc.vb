@@ -549,6 +549,7 @@ Public Class Lateral_FDc
     ''' PanelFDC_class_Paint.
     ''' </summary>
     Public Sub Chart_Highlight(ByVal pen_color As Color, ByVal pen_width As Single, ByVal points() As PointF, ByVal label As String, ByVal brush1 As Brush)
+        DataGridView_classes.Invalidate()
         Dim graph As Graphics
         graph = PanelFDC_class.CreateGraphics()
         Dim temp_state As drawing2d.GraphicsState

@@ -109,6 +109,7 @@ Public Class Mainform
                 ' Fields of the stations layer: 0 ID, 1 AREA (km2).
                 loadFilename = stations.CellValue(0, i)
                 watershedArea = stations.CellValue(1, i)
+                dboption = 1
                 SWAT = IO.File.Exists(path & "GangaDat\SWAT_" & loadFilename & ".txt")
                 WEAP = IO.File.Exists(path & "GangaDat\WEAP_" & loadFilename & ".txt")
                 Me.Hide()

@@ -73,10 +73,13 @@ Public Class MainformTests
     End Sub
 
     <Fact>
-    Public Sub Option1_ModelSelectOKReadsTheStationsModelFileIntoDisplayflow()
+    Public Sub Option1_ModelSelectOKReadsTheStationsModelFileIntoDisplayflowEvenAfterARefusedOption2File()
         Ui.Run(Sub()
                    Dim main As Mainform = Ui.StartMainform()
                    main.Option1ToolStripMenuItem.PerformClick()
+                   ' Option 2 sets dboption before its file is read; this one is refused.
+                   main.dboption = 2
+                   Ui.ClosingMessages(Sub() main.Import_Data(WriteRecord("199501,12.5", "199502;13.1")))
                    Dim station As Point = StationPixels(main)(0)
                    Ui.Click(main.AxMap_mainform, station.X, station.Y)
                    App.Forms.ModelSelect.RadioButtonSWAT.Checked = True
@@ -85,6 +88,8 @@ Public Class MainformTests
 
                    Dim lines() As String = IO.File.ReadAllLines(Ui.DataFolder & "GangaDat/SWAT_" & main.loadFilename & ".txt")
                    Assert.True(App.Forms.Displayflow.Visible)
+                   Assert.False(App.Forms.ModelSelect.Visible)
+                   Assert.NotNull(main.AxMap_mainform.get_GetObject(1))
                    Assert.True(App.Forms.Displayflow.PreviousToolStripMenuItem.Enabled)
                    Assert.Equal(lines.Length, App.Forms.Displayflow.noMonths)
                    Assert.Equal(lines(0).Split(ControlChars.Tab)(0), main.month(0))
