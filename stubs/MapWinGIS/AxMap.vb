@@ -10,14 +10,10 @@ Imports NetTopologySuite.Geometries
 Namespace AxMapWinGIS
 
     Public Class _DMapEvents_MouseDownEvent
-        Public button As Short
-        Public shift As Short
         Public x As Integer
         Public y As Integer
 
-        Public Sub New(ByVal button As Short, ByVal shift As Short, ByVal x As Integer, ByVal y As Integer)
-            Me.button = button
-            Me.shift = shift
+        Public Sub New(ByVal x As Integer, ByVal y As Integer)
             Me.x = x
             Me.y = y
         End Sub
@@ -159,10 +155,7 @@ Namespace AxMapWinGIS
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             MyBase.OnMouseDown(e)
             panFrom = e.Location
-            If SendMouseDown Then
-                Dim button As Short = If(e.Button = MouseButtons.Left, 1S, If(e.Button = MouseButtons.Right, 2S, 4S))
-                RaiseEvent MouseDownEvent(Me, New _DMapEvents_MouseDownEvent(button, 0S, e.X, e.Y))
-            End If
+            If SendMouseDown Then RaiseEvent MouseDownEvent(Me, New _DMapEvents_MouseDownEvent(e.X, e.Y))
         End Sub
 
         Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)

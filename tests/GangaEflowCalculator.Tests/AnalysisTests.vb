@@ -10,10 +10,8 @@ Public Class AnalysisTests
     ''' </summary>
     Private Shared Function OpenTwoYearRecord(Optional ByVal missingMonth As Integer = -1) As Displayflow
         Dim main As Mainform = Ui.StartMainform()
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "ganga_two_years.txt")
-        IO.File.WriteAllLines(file, Enumerable.Range(0, 24).Select(Function(i) (200001 + (i \ 12) * 100 + i Mod 12).ToString() & vbTab & If(i = missingMonth, "-9.9", If(i < 12, "10", "20"))))
         main.dboption = 2
-        main.Import_Data(file)
+        main.Import_Data(Ui.WriteRecord(Enumerable.Range(0, 24).Select(Function(i) (200001 + (i \ 12) * 100 + i Mod 12).ToString() & vbTab & If(i = missingMonth, "-9.9", If(i < 12, "10", "20"))).ToArray()))
         Ui.Settle()
         Return App.Forms.Displayflow
     End Function

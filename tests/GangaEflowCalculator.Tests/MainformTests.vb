@@ -79,7 +79,7 @@ Public Class MainformTests
                    main.Option1ToolStripMenuItem.PerformClick()
                    ' Option 2 sets dboption before its file is read; this one is refused.
                    main.dboption = 2
-                   Ui.ClosingMessages(Sub() main.Import_Data(WriteRecord("199501,12.5", "199502;13.1")))
+                   Ui.ClosingMessages(Sub() main.Import_Data(Ui.WriteRecord("199501,12.5", "199502;13.1")))
                    Dim station As Point = StationPixels(main)(0)
                    Ui.Click(main.AxMap_mainform, station.X, station.Y)
                    App.Forms.ModelSelect.RadioButtonSWAT.Checked = True
@@ -108,15 +108,6 @@ Public Class MainformTests
                End Sub)
     End Sub
 
-    Private Shared records As Integer
-
-    Private Shared Function WriteRecord(ByVal ParamArray lines() As String) As String
-        records += 1
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "ganga_record_" & records & ".txt")
-        IO.File.WriteAllLines(file, lines)
-        Return file
-    End Function
-
     <Fact>
     Public Sub Option2_ImportData_ReadsTabOrCommaSeparatedMonthsIntoDisplayflowWithoutPrevious()
         Ui.Run(Sub()
@@ -127,7 +118,7 @@ Public Class MainformTests
                    Next
                    lines(3) = "199804,-9.9"
                    main.dboption = 2
-                   main.Import_Data(WriteRecord(lines.ToArray()))
+                   main.Import_Data(Ui.WriteRecord(lines.ToArray()))
                    Ui.Settle()
 
                    Assert.False(main.Visible)
@@ -156,10 +147,10 @@ Public Class MainformTests
                    Dim twelve = Enumerable.Range(1, 12).Select(Function(m) "2001" & m.ToString("00") & vbTab & "5").ToList()
                    Dim cases As New Dictionary(Of String, String) From {
                        {IO.Path.Combine(IO.Path.GetTempPath(), "no_such_record.txt"), "Ganga Environmental Flow Calculator"},
-                       {WriteRecord(twelve.Concat({"200113" & vbTab & "5"}).ToArray()), "INVALID DATA FILE"},
-                       {WriteRecord(twelve.Concat({"200201" & vbTab & "five"}).ToArray()), "INVALID DATA FILE"},
-                       {WriteRecord(twelve.Concat({"200201" & vbTab & "5" & vbTab & "6"}).ToArray()), "INVALID DATA FILE"},
-                       {WriteRecord(twelve.Take(11).ToArray()), "INVALID DATA FILE"}}
+                       {Ui.WriteRecord(twelve.Concat({"200113" & vbTab & "5"}).ToArray()), "INVALID DATA FILE"},
+                       {Ui.WriteRecord(twelve.Concat({"200201" & vbTab & "five"}).ToArray()), "INVALID DATA FILE"},
+                       {Ui.WriteRecord(twelve.Concat({"200201" & vbTab & "5" & vbTab & "6"}).ToArray()), "INVALID DATA FILE"},
+                       {Ui.WriteRecord(twelve.Take(11).ToArray()), "INVALID DATA FILE"}}
                    For Each item In cases
                        Dim file As String = item.Key
                        Dim captions = Ui.ClosingMessages(Sub() main.Import_Data(file))

@@ -107,6 +107,16 @@ Friend Module Ui
         Return found
     End Function
 
+    Private records As Integer
+
+    ''' <summary>Writes a monthly flow record, one line a month, to a new temporary file; returns its path.</summary>
+    Public Function WriteRecord(ByVal ParamArray lines() As String) As String
+        records += 1
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "ganga_record_" & records & ".txt")
+        IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+
     ''' <summary>Runs action, closing each message box that it shows; returns their captions.</summary>
     Public Function ClosingMessages(ByVal action As Action) As List(Of String)
         Return WithDialogs(action, Sub(form) form.Close())
