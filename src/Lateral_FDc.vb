@@ -116,7 +116,7 @@ Public Class Lateral_FDc
         DataGridView_classes.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
         DataGridView_classes.MultiSelect = False
 
-        DataGridView_classes.AutoSizeRowsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells  ' autosize display
+        DataGridView_classes.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCells  ' autosize display
         DataGridView_classes.AllowUserToResizeColumns = False
         DataGridView_classes.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         DataGridView_classes.AllowUserToResizeRows = False
@@ -150,8 +150,8 @@ Public Class Lateral_FDc
             Dim ydistoshow_fdc As Single
             indexmouse = CInt(fdcintervals_x)
             ' Takes the height above the x-axis as a fraction of the chart, times fdcclassrange,
-            ' and raises ten to that power because the y-axis is log10.
-            ydistoshow_fdc = 10 ^ ((transformHeightfdc - tooltipmouse.Y) / chartHeightfdc * (Displayflow.fdcclassrange))
+            ' adds the axis minimum, and raises ten to that power because the y-axis is log10.
+            ydistoshow_fdc = 10 ^ ((transformHeightfdc - tooltipmouse.Y) / chartHeightfdc * (Displayflow.fdcclassrange) + Displayflow.chartMin_fdc)
             xperctitle = Displayflow.seventeenPer(indexmouse)
             ydis = modifiedFlow.numberFormat(ydistoshow_fdc)
             ToolTipLateralfdc.SetToolTip(PanelFDC_class, xperctitle + " , " + ydis)
@@ -173,10 +173,10 @@ Public Class Lateral_FDc
         factorFdcClass = chartlengthfdc / 16
         LabelFDCX2.Location = New Point(PanelFDC_class.Width / 2 - 20, PanelFDC_class.Height - 24)
         Panel_labely_FDC2.Location = New Point(4, PanelFDC_class.Height / 2 - 47)
-        ' Stops before any curve is drawn. Because this is the Paint handler, the message returns
-        ' on every repaint while FDCMax is 0.
+        ' Stops before any curve is drawn. The message is painted on the panel, since a message
+        ' box here would return on every repaint while FDCMax is 0.
         If Displayflow.FDCMax = 0 Then
-            MsgBox("FDC curve cannot be drawn since flow values are very small")
+            e.Graphics.DrawString("FDC curve cannot be drawn since flow values are very small", Me.Font, Brushes.Black, 75, 24)
             Exit Sub
         End If
 
@@ -559,8 +559,10 @@ Public Class Lateral_FDc
         graph.TranslateTransform(75, y_translate)
         ' First overpaints a 2.5-wide stroke in the form's BackColor. This way a later 1.5-wide
         ' redraw does not sit on top of the earlier thick line.
-        graph.DrawCurve(New Pen(BackColor, 2.5), points, 0)
-        graph.DrawCurve(New Pen(pen_color, pen_width), points, 0)
+        Using backPen As New Pen(BackColor, 2.5), curvePen As New Pen(pen_color, pen_width)
+            graph.DrawCurve(backPen, points, 0)
+            graph.DrawCurve(curvePen, points, 0)
+        End Using
         graph.DrawString(label, fontlabel, brush1, StringPoint_x, StringPoint_y)
         temp_state = graph.Save()
         graph.Dispose()
@@ -729,8 +731,9 @@ Public Class Lateral_FDc
         OriginalIndex()
         For i As Integer = 0 To Displayflow.dataFdcCount - 1
             ' modifiedPoints holds the original position of each value in the series. Mod 12 turns
-            ' that position into an index into noDays, with position 0 taken as noDays(0).
-            month = modifiedPoints(i) Mod 12
+            ' that position into an index into noDays, with position 0 taken as the record's first
+            ' month.
+            month = (modifiedPoints(i) + CInt(Mainform.month(0).Substring(4, 2)) - 1) Mod 12
             day = Displayflow.noDays(month)
             ' Turns the monthly amount into a rate per second: value × 1,000,000 divided by the
             ' seconds in that month (days × 86,400). Example: 2.592 over 30 days gives 2,592,000 /

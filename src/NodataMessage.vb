@@ -14,6 +14,11 @@ Public Class NodataMessage
 
     End Sub
 
+    Private Sub NodataMessage_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Closing by the title bar or Alt+F4 gives the main window back too.
+        Mainform.Enabled = True
+    End Sub
+
 
     Private Sub NodataMessage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

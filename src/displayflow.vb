@@ -155,9 +155,9 @@ Public Class Displayflow
         ' Seasonal_Variation reads. Statistics fills MAR and annualdata for CV. FDCcalculate fills
         ' the arrays that FDCplotPoints interpolates.
         noMonths = Mainform.noElements
-        ' The record is taken as whole years of 12 months. Assigning the quotient to an Integer
-        ' rounds it.
-        noYears = Mainform.noElements / 12
+        ' The record is taken as whole years of 12 months. Integer division drops the months
+        ' after the last whole year.
+        noYears = Mainform.noElements \ 12
         PanelTSlength()
         PanelAnTSlength()
         AnnualTS()
@@ -290,9 +290,13 @@ Public Class Displayflow
     Public Sub Seasonal_Variation()
         Dim dis_singleyear(noMonths - 1) As Single
         Dim countn As Integer = 0
+        ' Position l of each record year is calendar month l + firstMonth (0 is January).
+        Dim firstMonth As Integer = CInt(Mainform.month(0).Substring(4, 2)) - 1
+        Dim validMonths As Integer
         'initialize arrays
         For l = 0 To 11
             monthlyTotalDis(l) = 0
+            validMonths = 0
             For n = l To noMonths - 1 Step 12
                 'check for no data(98)
                 If Mainform.DischargeSingle(n) < 0 Then
@@ -302,21 +306,22 @@ Public Class Displayflow
                     countn = countn + 1
                 Else
                     dis_singleyear(n) = Mainform.DischargeSingle(n)
+                    validMonths = validMonths + 1
                 End If
                 monthlyTotalDis(l) = monthlyTotalDis(l) + dis_singleyear(n)
             Next
-            ' Missing months add 0 to the total. The divisor counts only years without missing
-            ' months. Example: a total of 1200 over 10 valid years with noDays(l) = 31 gives 1200
-            ' * 31 * 86400 / (10 * 1e6) = 321.408 MCM.
-            monthlyAvgDis(l) = monthlyTotalDis(l) * noDays(l) * 3600 * 24 / ((noYears - nodatacountannual) * 1000000)
+            ' Missing months add 0 to the total, and the divisor counts only the months that are
+            ' not missing. Example: a total of 1200 over 10 valid January months gives 1200 * 31 *
+            ' 86400 / (10 * 1e6) = 321.408 MCM.
+            monthlyAvgDis(l) = monthlyTotalDis(l) * noDays((l + firstMonth) Mod 12) * 3600 * 24 / (validMonths * 1000000)
         Next
 
         maxYearMax = 0
         For l As Single = 0 To 11
             ' Rows CounterMax and CounterMin are read at 12 * year + l, so the years must start at
             ' the first element of the record.
-            maxYear(l) = dis_singleyear(12 * CounterMax + l) * noDays(l) * 3600 * 24 / 1000000
-            minYear(l) = dis_singleyear(12 * CounterMin + l) * noDays(l) * 3600 * 24 / 1000000
+            maxYear(l) = dis_singleyear(12 * CounterMax + l) * noDays((l + firstMonth) Mod 12) * 3600 * 24 / 1000000
+            minYear(l) = dis_singleyear(12 * CounterMin + l) * noDays((l + firstMonth) Mod 12) * 3600 * 24 / 1000000
             If l = 0 Then
                 minYearMin = minYear(l)
             End If
@@ -368,7 +373,7 @@ Public Class Displayflow
     Public Sub FDCcalculate()
 
         noMonths = Mainform.noElements
-        noYears = Mainform.noElements / 12
+        noYears = Mainform.noElements \ 12
 
         'generate data for FDC taking days into account and modifying discharge accordingly and displaying on screen
         Dim index As Integer
@@ -376,7 +381,7 @@ Public Class Displayflow
         dataFdcCount = 0
         For index = 0 To noMonths - 1
 
-            modInt = index Mod 12
+            modInt = (index + CInt(Mainform.month(0).Substring(4, 2)) - 1) Mod 12
             monthDays = noDays(modInt)
 
             ReDim Preserve fdcDischarge(index)
@@ -441,9 +446,9 @@ Public Class Displayflow
             End If
         Next
 
-        ' FDCMax stays 0 when no month exceeds 1 MCM. Every later FDC step treats 0 as "no curve",
-        ' and EFR is then disabled.
-        FDCMax = FDClogMax
+        ' FDCMax stays 0 when fewer than two months reach 1 MCM, as the curve needs two points.
+        ' Every later FDC step treats 0 as "no curve", and EFR is then disabled.
+        FDCMax = If(CounterFDClog > 1, FDClogMax, 0)
         FDCMin = FDClogMin
 
     End Sub
@@ -675,7 +680,7 @@ Public Class Displayflow
         If max_Graph > 0.00001 And max_Graph <= 0.0001 Then
             Yrange_FDC_LT0(6, 0.00001, max_Graph, min_Graph)
 
-        ElseIf max_Graph > 0.0001 And max_Graph <= 0.0003 Then
+        ElseIf max_Graph > 0.0001 And max_Graph <= 0.001 Then
             Yrange_FDC_LT0(5, 0.0001, max_Graph, min_Graph)
 
         ElseIf max_Graph > 0.001 And max_Graph <= 0.01 Then
@@ -990,7 +995,7 @@ Public Class Displayflow
 
             If chartMax < 1 Then
                 textToDisp = yValue.ToString("f8")
-            ElseIf chartMax > 1 And chartMax <= 10 Then
+            ElseIf chartMax >= 1 And chartMax <= 10 Then
                 textToDisp = yValue.ToString("f1")
             Else
                 textToDisp = yValue.ToString("f0")

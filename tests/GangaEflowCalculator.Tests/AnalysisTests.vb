@@ -4,14 +4,19 @@ Imports App = GangaEflowCalculator.My.MyProject
 Public Class AnalysisTests
 
     ''' <summary>
-    ''' Opens Displayflow on two years of 10 and then 20 m3/s: annual runoff 311.04 and 622.08
-    ''' MCM (30-day months), monthly volumes from 24.192 to 53.568 MCM (each month's own days);
-    ''' missingMonth, if given, is marked missing.
+    ''' Opens Displayflow on two years of 10 and then 20 m3/s from January 2000, or from month
+    ''' firstMonth: annual runoff 311.04 and 622.08 MCM (30-day months), monthly volumes from 24.192
+    ''' to 53.568 MCM (each month's own days); missingMonth, if given, is marked missing.
     ''' </summary>
-    Private Shared Function OpenTwoYearRecord(Optional ByVal missingMonth As Integer = -1) As Displayflow
+    Private Shared Function OpenTwoYearRecord(Optional ByVal missingMonth As Integer = -1, Optional ByVal firstMonth As Integer = 1) As Displayflow
+        Return OpenRecord(Enumerable.Range(0, 24).Select(Function(i) If(i = missingMonth, "-9.9", If(i < 12, "10", "20"))), firstMonth)
+    End Function
+
+    ''' <summary>Opens Displayflow on a record of the given flows, one a month from month firstMonth of 2000.</summary>
+    Private Shared Function OpenRecord(ByVal flows As IEnumerable(Of String), Optional ByVal firstMonth As Integer = 1) As Displayflow
         Dim main As Mainform = Ui.StartMainform()
         main.dboption = 2
-        main.Import_Data(Ui.WriteRecord(Enumerable.Range(0, 24).Select(Function(i) (200001 + (i \ 12) * 100 + i Mod 12).ToString() & vbTab & If(i = missingMonth, "-9.9", If(i < 12, "10", "20"))).ToArray()))
+        main.Import_Data(Ui.WriteRecord(flows.Select(Function(flow, i) ((2000 + (i + firstMonth - 1) \ 12) * 100 + (i + firstMonth - 1) Mod 12 + 1).ToString() & vbTab & flow).ToArray()))
         Ui.Settle()
         Return App.Forms.Displayflow
     End Function
@@ -43,6 +48,29 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
+    Public Sub Displayflow_TakesEachCalendarMonthsDaysAndValidMonthsWhateverTheRecordsStartLengthOrGaps()
+        Ui.Run(Sub()
+                   ' From October 2000, with November 2000 missing.
+                   Dim display As Displayflow = OpenTwoYearRecord(missingMonth:=1, firstMonth:=10)
+                   Assert.Equal(24.192, display.FDCArray(22), 3) ' February 2001: 10 m3/s over 28 days
+                   Assert.Equal(15 * 28 * 0.0864, display.monthlyAvgDis(4), 3) ' both Februaries
+                   Assert.Equal(15 * 31 * 0.0864, display.monthlyAvgDis(0), 3) ' both Octobers, one in the incomplete year
+                   Assert.Equal(20 * 28 * 0.0864, display.maxYear(4), 3)
+
+                   ' 18 months: one whole year, and six months that count only in the monthly averages.
+                   display = OpenRecord(Enumerable.Range(0, 18).Select(Function(i) If(i < 12, "10", "20")))
+                   Assert.Equal(311.04, display.MAR, 2)
+                   Assert.Equal(15 * 31 * 0.0864, display.monthlyAvgDis(0), 3)
+
+                   ' A single month of at least 1 MCM gives no curve.
+                   display = OpenRecord(Enumerable.Range(0, 12).Select(Function(i) If(i = 5, "10", "0.1")))
+                   Assert.True(display.Visible)
+                   Assert.Equal("Flow Duration Curve cannot be drawn since flow values are very small", display.Label5.Text)
+                   Assert.False(display.CalculateEFRToolStripMenuItem.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CalculateEFR_FillsTheClassTableAndPercentMARFromTheDurationCurve()
         Ui.Run(Sub()
                    OpenTwoYearRecord()
@@ -64,6 +92,12 @@ Public Class AnalysisTests
                    Next
                    Assert.Equal(lateral.percentMAR_C.ToString(), lateral.TextBoxC.Text)
                    Assert.NotEmpty(Ui.PixelsOf(Ui.Picture(lateral.Panel_labely_FDC2), Color.Black))
+
+                   ' The tooltip on the x-axis gives the axis minimum, 10 MCM.
+                   Dim chart As Panel = lateral.PanelFDC_class
+                   Cursor.Position = chart.PointToScreen(New Point(75, chart.Height - 45))
+                   GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(chart, {New MouseEventArgs(MouseButtons.None, 0, 75, chart.Height - 45, 0)})
+                   Assert.Equal("0.01 , 10.0", lateral.ToolTipLateralfdc.GetToolTip(chart))
 
                    lateral.RadioButtonC.Checked = True
                    Assert.Equal(Color.LightBlue, grid.Columns(4).DefaultCellStyle.BackColor)
@@ -105,7 +139,7 @@ Public Class AnalysisTests
     <Fact>
     Public Sub DisplayTimeSeries_ChartsTheCheckedClassesModifiedFlowBesideTheNaturalFlow()
         Ui.Run(Sub()
-                   OpenTwoYearRecord(missingMonth:=3)
+                   OpenTwoYearRecord(missingMonth:=3, firstMonth:=10)
                    Dim main As Mainform = App.Forms.Mainform
                    Dim lateral As Lateral_FDc = CalculateEFR()
                    Dim captions = Ui.ClosingMessages(Sub() lateral.DisplayTSToolStripMenuItem.PerformClick())
@@ -121,6 +155,11 @@ Public Class AnalysisTests
                        Assert.Equal(2, curves.Count)
                        Assert.Equal("Class " & radio.Text, curves(1).Label.Text)
                        Assert.Equal(24, curves(1).Points.Count)
+                       ' Each month's modified flow, over that calendar month's days, is the class curve's volume at its rank.
+                       For rank As Integer = 0 To 22
+                           Dim days As Integer = App.Forms.Displayflow.noDays(CInt(main.month(lateral.modifiedPoints(rank)).Substring(4, 2)) - 1)
+                           Assert.Equal(lateral.Modified_Dis(rank), lateral.modifiedDisrate(rank) * days * 0.0864, 3)
+                       Next
                        ' The missing month is left out of both lines.
                        Assert.True(curves(0).Points(3).IsMissing And curves(1).Points(3).IsMissing)
                        For Each i As Integer In Enumerable.Range(0, 24).Except({3})

@@ -58,7 +58,7 @@ Public Class MainformTests
     End Sub
 
     <Fact>
-    Public Sub Option1_APressAwayFromTheStationsShowsNodataMessageWhoseOKGivesTheMapBack()
+    Public Sub Option1_APressAwayFromTheStationsShowsNodataMessageWhoseOKOrCloseGivesTheMapBack()
         Ui.Run(Sub()
                    Dim main As Mainform = Ui.StartMainform()
                    main.Option1ToolStripMenuItem.PerformClick()
@@ -69,6 +69,12 @@ Public Class MainformTests
                    App.Forms.NodataMessage.ButtonOKNodata.PerformClick()
                    Assert.True(main.Enabled)
                    Assert.True(main.Visible)
+
+                   ' Closed by its title bar instead of OK.
+                   Ui.Click(main.AxMap_mainform, 2, 2)
+                   Assert.False(main.Enabled)
+                   App.Forms.NodataMessage.Close()
+                   Assert.True(main.Enabled)
                End Sub)
     End Sub
 
