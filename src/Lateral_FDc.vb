@@ -733,7 +733,7 @@ Public Class Lateral_FDc
             ' modifiedPoints holds the original position of each value in the series. Mod 12 turns
             ' that position into an index into noDays, with position 0 taken as the record's first
             ' month.
-            month = (modifiedPoints(i) + CInt(Mainform.month(0).Substring(4, 2)) - 1) Mod 12
+            month = (modifiedPoints(i) + Displayflow.firstMonth) Mod 12
             day = Displayflow.noDays(month)
             ' Turns the monthly amount into a rate per second: value × 1,000,000 divided by the
             ' seconds in that month (days × 86,400). Example: 2.592 over 30 days gives 2,592,000 /

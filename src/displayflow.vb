@@ -9,6 +9,9 @@ Imports MapWinGIS
 ''' </summary>
 Public Class Displayflow
     Public noMonths, noYears As Integer
+    ' The calendar month of the record's first month, 0 for January: position i of the record is
+    ' calendar month (i + firstMonth) Mod 12.
+    Public firstMonth As Integer
 
     'PanelTS variables
     Public TSRange As Single
@@ -158,6 +161,7 @@ Public Class Displayflow
         ' The record is taken as whole years of 12 months. Integer division drops the months
         ' after the last whole year.
         noYears = Mainform.noElements \ 12
+        firstMonth = CInt(Mainform.month(0).Substring(4, 2)) - 1
         PanelTSlength()
         PanelAnTSlength()
         AnnualTS()
@@ -290,8 +294,6 @@ Public Class Displayflow
     Public Sub Seasonal_Variation()
         Dim dis_singleyear(noMonths - 1) As Single
         Dim countn As Integer = 0
-        ' Position l of each record year is calendar month l + firstMonth (0 is January).
-        Dim firstMonth As Integer = CInt(Mainform.month(0).Substring(4, 2)) - 1
         Dim validMonths As Integer
         'initialize arrays
         For l = 0 To 11
@@ -381,7 +383,7 @@ Public Class Displayflow
         dataFdcCount = 0
         For index = 0 To noMonths - 1
 
-            modInt = (index + CInt(Mainform.month(0).Substring(4, 2)) - 1) Mod 12
+            modInt = (index + firstMonth) Mod 12
             monthDays = noDays(modInt)
 
             ReDim Preserve fdcDischarge(index)
