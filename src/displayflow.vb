@@ -219,8 +219,6 @@ Public Class Displayflow
     End Sub
 
     Public Sub AnnualTS()
-        Dim dis_singleyear(noMonths - 1) As Single
-
         MaxAn = 0
         ' The large start value makes the first valid year set MinAn.
         MinAn = 1000000000000000
@@ -231,10 +229,7 @@ Public Class Displayflow
         nodatacountannual = 0
         For i = 0 To noMonths - 1 Step 12
             ReDim Preserve DisAnnual(counter)
-            If i = 0 Then
-            End If
             Dim dis_no As Single = 0
-            Dim tempDis As Single = 0
             For k = i To i + 11
                 ' One negative (missing) month marks the whole year missing and counts it once.
                 If Mainform.DischargeSingle(k) < 0 Then
@@ -293,7 +288,6 @@ Public Class Displayflow
     'code for seasonal variation
     Public Sub Seasonal_Variation()
         Dim dis_singleyear(noMonths - 1) As Single
-        Dim countn As Integer = 0
         Dim validMonths As Integer
         'initialize arrays
         For l = 0 To 11
@@ -305,7 +299,6 @@ Public Class Displayflow
                     ' dis_singleyear keeps every month with missing ones set to 0. The wettest and
                     ' driest year rows read below come from it.
                     dis_singleyear(n) = 0
-                    countn = countn + 1
                 Else
                     dis_singleyear(n) = Mainform.DischargeSingle(n)
                     validMonths = validMonths + 1
@@ -836,16 +829,9 @@ Public Class Displayflow
 
         Dim i As Integer
 
-        Dim txt_X As String
-        Dim cd, ci As Integer
-
-        Dim displaycount As Integer
-
         Dim font_gridline As Font
         Dim pen_grid As Pen
-        Dim yTextPoint As Single
         Dim dispRect_X As Rectangle
-        Dim format_Xtext As StringFormat
 
         ' Margins of 23 px sit top and bottom. With a 161 px panel the plot is 115 px tall and its
         ' base is at y = 138, which matches the tooltip's 23..138 band.
@@ -984,7 +970,6 @@ Public Class Displayflow
         Dim pen_ytextFDC As Pen
         pen_ytextFDC = New Pen(Color.Gray, 0.5)
 
-        Dim ytextPoint As Single
         Dim dispRect As Rectangle
         Dim ytext_format_fdc As New StringFormat
 
@@ -1204,10 +1189,8 @@ Public Class Displayflow
         Dim month_txt As String
         Dim dispRect As Rectangle
 
-        Dim pen_monthlyDischarge As Pen
         Dim pen_maxYear As Pen
         Dim pen_minYear As Pen
-        Dim pen_axis As Pen
         Dim pen_avgBar As Pen
 
         Dim pointsSeq(11) As PointF
@@ -1242,7 +1225,6 @@ Public Class Displayflow
         sbBlue = New SolidBrush(Color.LightSteelBlue)
         pen_minYear = New Pen(Color.Teal, 1.5)
         pen_maxYear = New Pen(Color.Crimson, 1.5)
-        pen_axis = New Pen(Color.Black, 1)
         pen_avgBar = New Pen(Color.Black, 1)
 
         e.Graphics.TranslateTransform(75, 130)
@@ -1371,23 +1353,17 @@ Public Class Displayflow
         Dim paneltsHeight As Single = PanelFDCContainer.ClientSize.Height - 62
         Dim points(16) As PointF
         Dim pen_curve As Pen
-        Dim pen_grid As Pen
         Dim font_xText As Font
         Dim font_yText As Font
-        Dim xPoints(16) As Integer
-        Dim yFDCPoints(16) As Integer
 
-        Dim yTextPoint As Single
         Dim dispRect_Y As Rectangle
         Dim dispRect_X As Rectangle
         Dim ytextvalue As Single
         Dim ytext, xtext As String
-        Dim xTextPoint As Single
         Dim format_text As StringFormat
         Dim format_text2 As StringFormat
         Dim pen_ytext As Pen
         Dim paneltsBaseY As Single = PanelFDCContainer.ClientSize.Height - 39
-        Dim discharge(16) As Single
 
 
         If FDCMax = 0 Then
@@ -1504,7 +1480,6 @@ Public Class Displayflow
         Dim CVRect As New Rectangle(15, 70, 140, 15)
         Dim RecordRect As New Rectangle(15, 100, 140, 15)
         Dim AreaRect As New Rectangle(15, 130, 140, 15)
-        Dim StatisticValueRect As Rectangle
         Dim Statisticsformat As New StringFormat
         Dim StatisticsformatRight As New StringFormat
         Statisticsformat.Alignment = StringAlignment.Near
