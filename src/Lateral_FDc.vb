@@ -303,8 +303,7 @@ Public Class Lateral_FDc
                 ydatastring1_fdc = y_scale1_fdc.ToString("f0")
             End If
 
-            Dim ylabelwith1_fdc As String = ydatastring1_fdc
-            e.Graphics.DrawString(ylabelwith1_fdc, font1, Brushes.Black, ylabel1_fdc, formatYlabels)
+            e.Graphics.DrawString(ydatastring1_fdc, font1, Brushes.Black, ylabel1_fdc, formatYlabels)
             e.Graphics.DrawLine(penShadow_yaxis, -2, -IntervalsFdc * i, 0, -IntervalsFdc * i)
         Next
 
@@ -552,7 +551,6 @@ Public Class Lateral_FDc
         DataGridView_classes.Invalidate()
         Dim graph As Graphics
         graph = PanelFDC_class.CreateGraphics()
-        Dim temp_state As drawing2d.GraphicsState
         Dim y_translate As Single = PanelFDC_class.Height - 45
         Dim StringPoint_x As Single = points(1).X - 5
         Dim StringPoint_y As Single = points(1).Y - 5
@@ -564,7 +562,6 @@ Public Class Lateral_FDc
             graph.DrawCurve(curvePen, points, 0)
         End Using
         graph.DrawString(label, fontlabel, brush1, StringPoint_x, StringPoint_y)
-        temp_state = graph.Save()
         graph.Dispose()
 
 
@@ -574,18 +571,14 @@ Public Class Lateral_FDc
     ''' have that ratio. Example: 5, 3 and 1 give about 0.8.
     ''' </summary>
     Public Function Endpoints(ByVal Startpoint As Single, ByVal Endpoint As Single, ByVal endpoint1 As Single) As Single
-        Dim endpoint1_val As Single
-        endpoint1_val = -(((Startpoint - Endpoint) / (0.9000000000000057)) * (0.0899999999999892)) + endpoint1
-        Return (endpoint1_val)
+        Return -(((Startpoint - Endpoint) / (0.9000000000000057)) * (0.0899999999999892)) + endpoint1
     End Function
     ''' <summary>
     ''' Extends a sequence by one equal step and returns y1 + (y1 - y0). For example, 2.0 then 1.8
     ''' gives 1.6. The values are log10 flows, so an equal step here is an equal ratio in flow.
     ''' </summary>
-    Public Function yfind(ByVal y0 As Single, ByVal y1 As Single)
-        Dim yhaver As Single
-        yhaver = 2 * y1 - (y0)
-        Return (yhaver)
+    Public Function yfind(ByVal y0 As Single, ByVal y1 As Single) As Single
+        Return 2 * y1 - y0
     End Function
 
     Private Sub Lateral_FDc_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
@@ -795,8 +788,8 @@ Public Class Lateral_FDc
 
         Dim headers_col(1) As String
         Dim string_column(16) As String
-        headers_col(0) = DataGridView_classes.Columns(0).HeaderText.ToString
-        headers_col(1) = DataGridView_classes.Columns(n).HeaderText.ToString
+        headers_col(0) = DataGridView_classes.Columns(0).HeaderText
+        headers_col(1) = DataGridView_classes.Columns(n).HeaderText
         For i = 0 To 16
             string_column(i) = DataGridView_classes.Rows(i).Cells(n).Value
         Next i
@@ -813,17 +806,15 @@ Public Class Lateral_FDc
     ''' from seventeenPer. Example: two neighbours both at log 1 (flow 10), 10 percent apart, add
     ''' 100. The 12/100 factor cancels in PercentMAR, which only compares areas.
     ''' </summary>
-    Public Function Curvearea(ByVal Array() As Single)
-        Dim yval As Single
+    Public Function Curvearea(ByVal dischargeArray() As Single) As Single
         Dim curve_area As Single
         Dim trap_area As Single
         curve_area = 0
         For i = 0 To 15
-            trap_area = (((10 ^ (Array(i)) + 10 ^ (Array(i + 1))) / (2)) * (Displayflow.seventeenPer(i + 1) - Displayflow.seventeenPer(i)))
+            trap_area = (((10 ^ (dischargeArray(i)) + 10 ^ (dischargeArray(i + 1))) / (2)) * (Displayflow.seventeenPer(i + 1) - Displayflow.seventeenPer(i)))
             curve_area = curve_area + trap_area
         Next
-        yval = curve_area * 12 / 100
-        Return yval
+        Return curve_area * 12 / 100
     End Function
     Public Sub PercentMAR()
         ' The natural area comes from seventeenMAR, not from seventeenDis.
@@ -1103,7 +1094,7 @@ Public Class Lateral_FDc
             For j = 0 To 16
                 For i = 0 To 7
                     tosaveString(j, i) = DataGridView_classes.Rows(j).Cells(i).Value
-                    stringRef(i) = DataGridView_classes.Columns(i).HeaderText.ToString
+                    stringRef(i) = DataGridView_classes.Columns(i).HeaderText
                 Next
             Next
 

@@ -133,7 +133,7 @@ Public Class Displayflow
     Public month_Year12() As Object = {"D", "J", "F", "M", "A", "M", "J", "J", "A", "S", "O", "N"}
 
     Public seasonRange As Single
-    Public fdcclassrange As New Single
+    Public fdcclassrange As Single
 
     Private Sub Displayflow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -197,8 +197,7 @@ Public Class Displayflow
             factorts = (PanelTSContainer.Width - 100) / noYears
             factormonths = (PanelTSContainer.Width - 100) / noMonths
         Else
-            Dim PaneltswidthInt As Integer = CType(Paneltswidth, Int32)
-            PanelTS.Width = PaneltswidthInt
+            PanelTS.Width = Paneltswidth
             factorts = 48
             factormonths = 4
         End If
@@ -212,8 +211,7 @@ Public Class Displayflow
             PanelAnTS.Dock = DockStyle.Fill
             factorAn = (PanelAnTSContainer.Width - 100) / noYears
         Else
-            Dim PanelantswidthInt As Integer = CType(Panelantswidth, Int32)
-            PanelAnTS.Width = PanelantswidthInt
+            PanelAnTS.Width = Panelantswidth
             factorAn = 6
         End If
     End Sub
@@ -838,7 +836,6 @@ Public Class Displayflow
         paneltsHeight = PanelTS.Height - 46
         paneltsBaseY = PanelTS.Height - 23
         Dim points(noMonths - 1) As PointF
-        Dim xPoints(noMonths - 1) As Integer
 
         ' noIntervals, chartRange and chartMax are shared fields that every chart's paint
         ' overwrites, and so is noPixels. GridlinesX and yTextLabels read them, so the range
@@ -853,8 +850,7 @@ Public Class Displayflow
         TSnopixels = noPixels
 
         For i = 0 To noMonths - 1
-            xPoints(i) = i
-            points(i).X = xPoints(i) * factormonths
+            points(i).X = i * factormonths
             points(i).Y = Mainform.DischargeSingle(i) * (-paneltsHeight / chartRange)
             ' Clamping puts missing (negative) months on the baseline and flows above the chart
             ' top at the top edge.
@@ -964,7 +960,6 @@ Public Class Displayflow
         Dim index As Integer
 
         Dim yValue As Single
-        Dim labelText As String
         Dim textToDisp As String
 
         Dim pen_ytextFDC As Pen
@@ -978,7 +973,7 @@ Public Class Displayflow
 
         For index = 0 To noIntervals
             dispRect = New Rectangle(-55, (0 - index) * noPixels - 6, 45, 10)
-            yValue = chartRange / noIntervals * index + 0
+            yValue = chartRange / noIntervals * index
 
             If chartMax < 1 Then
                 textToDisp = yValue.ToString("f8")
@@ -989,8 +984,7 @@ Public Class Displayflow
             End If
 
 
-            labelText = textToDisp
-            e.Graphics.DrawString(labelText, font_ytext, Brushes.Black, dispRect, ytext_format_fdc)
+            e.Graphics.DrawString(textToDisp, font_ytext, Brushes.Black, dispRect, ytext_format_fdc)
             e.Graphics.DrawLine(pen_ytextFDC, -2, (-noPixels) * index, 0, (-noPixels) * index)
 
         Next
@@ -1049,7 +1043,6 @@ Public Class Displayflow
         Dim index As Integer
         Dim pointsAn(noYears - 1) As PointF
         Dim j As Integer
-        Dim yAnPoints(noYears - 1) As Integer
         Dim SBGrey As SolidBrush
 
         chart_Range_Find(MaxAn)
@@ -1064,8 +1057,7 @@ Public Class Displayflow
         paneltsAnWidth = PanelAnTS.Height - 23
 
         For j = 0 To noYears - 1
-            yAnPoints(j) = j
-            pointsAn(j).X = yAnPoints(j) * factorAn
+            pointsAn(j).X = j * factorAn
             pointsAn(j).Y = DisAnnual(j) * (-paneltsAnHeight / chartRange)
             If pointsAn(j).Y > 0 Then
                 pointsAn(j).Y = 0
@@ -1194,7 +1186,6 @@ Public Class Displayflow
         Dim pen_avgBar As Pen
 
         Dim pointsSeq(11) As PointF
-        Dim xSeq(11) As Integer
         Dim pointsMaxYear(11) As PointF
         Dim pointsMinYear(11) As PointF
 
@@ -1206,12 +1197,11 @@ Public Class Displayflow
         Dim canvasFormat As New StringFormat
 
         For index = 0 To 11
-            xSeq(index) = index
             ' 7.5 puts the curve points near the middle of each 16 px bar.
-            pointsMinYear(index).X = Convert.ToSingle(xSeq(index) * 16) + 7.5
+            pointsMinYear(index).X = index * 16 + 7.5
             pointsMinYear(index).Y = minYear(index) * (-107 / chartRange)
 
-            pointsMaxYear(index).X = Convert.ToSingle(xSeq(index) * 16) + 7.5
+            pointsMaxYear(index).X = index * 16 + 7.5
             pointsMaxYear(index).Y = maxYear(index) * (-107 / chartRange)
             ' Only the wettest year curve is clamped at the chart top. The range comes from its
             ' peak month.
@@ -1219,7 +1209,7 @@ Public Class Displayflow
                 pointsMaxYear(index).Y = -107
             End If
 
-            pointsSeq(index).X = Convert.ToSingle(xSeq(index) * 16)
+            pointsSeq(index).X = index * 16
             pointsSeq(index).Y = monthlyAvgDis(index) * (-107 / chartRange)
         Next
         sbBlue = New SolidBrush(Color.LightSteelBlue)
@@ -1508,7 +1498,7 @@ Public Class Displayflow
         ' characters, a dot, then two.
         e.Graphics.DrawString(Mainform.month(0).Substring(0, 4) & "." & Mainform.month(0).Substring(4, 2) & " to " & Mainform.month(noMonths - 1).Substring(0, 4) & "." & Mainform.month(noMonths - 1).Substring(4, 2) & "", font_stats, Brushes.Black, New Rectangle(175, 100, 110, 15), StatisticsformatRight)
         If Mainform.dboption <> 2 Then
-            e.Graphics.DrawString(CType(Mainform.watershedArea, String) & " km2", font_stats, Brushes.Black, New Rectangle(175, 130, 110, 15), StatisticsformatRight)
+            e.Graphics.DrawString(Mainform.watershedArea & " km2", font_stats, Brushes.Black, New Rectangle(175, 130, 110, 15), StatisticsformatRight)
         End If
 
     End Sub
