@@ -567,11 +567,11 @@ Public Class Lateral_FDc
 
     End Sub
     ''' <summary>
-    ''' Returns endpoint1 minus about 0.1 times (Startpoint - Endpoint), since the two constants
-    ''' have that ratio. Example: 5, 3 and 1 give about 0.8.
+    ''' Returns endpoint1 minus about 0.1 times (Startpoint - Endpoint): the slope over the 99 to
+    ''' 99.9 percent gap, carried over the 99.9 to 99.99 gap. Example: 5, 3 and 1 give about 0.8.
     ''' </summary>
     Public Function Endpoints(ByVal Startpoint As Single, ByVal Endpoint As Single, ByVal endpoint1 As Single) As Single
-        Return -(((Startpoint - Endpoint) / (0.9000000000000057)) * (0.0899999999999892)) + endpoint1
+        Return -(((Startpoint - Endpoint) / (99.9 - 99)) * (99.99 - 99.9)) + endpoint1
     End Function
     ''' <summary>
     ''' Extends a sequence by one equal step and returns y1 + (y1 - y0). For example, 2.0 then 1.8

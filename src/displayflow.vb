@@ -277,7 +277,7 @@ Public Class Displayflow
             'calculate /variables dependent on size of panel, as they are used for drawing chart
             factorfdc = (PanelFDCContainer.Width - 100) / 16
         Else
-            PanelFDC.Width = 478
+            PanelFDC.Width = panelfdcwidth
             factorfdc = 23.625
 
         End If
@@ -1218,8 +1218,8 @@ Public Class Displayflow
         pen_avgBar = New Pen(Color.Black, 1)
 
         e.Graphics.TranslateTransform(75, 130)
-        ' 107 / 107 * 12 * 16 is 192 px, the width of 12 bars.
-        Call GridlinesX(107 / 107 * 12 * 16, e)
+        ' 12 bars of 16 px.
+        Call GridlinesX(12 * 16, e)
 
         Dim pen_gridString As New Pen(Color.Silver, 0.1)
         pen_gridString.DashStyle = DashStyle.Dot
@@ -1239,7 +1239,7 @@ Public Class Displayflow
         e.Graphics.DrawCurve(pen_maxYear, pointsMinYear, 0)
         e.Graphics.DrawCurve(pen_minYear, pointsMaxYear, 0)
 
-        Call Draw_axis(0, 0, 11 * 16 + 16, 11 * 16 + 16, 0, -107, 0, -107, e)
+        Call Draw_axis(0, 0, 12 * 16, 12 * 16, 0, -107, 0, -107, e)
         Call yTextLabels(maxYearMax, e)
 
         Dim format_text2 As New StringFormat
@@ -1602,7 +1602,7 @@ Public Class Displayflow
             factormonths = (PanelTSContainer.Width - 100) / noMonths
 
         Else
-            PanelTS.Width = 100 + 48 * noYears
+            PanelTS.Width = Paneltswidth
             factorts = 48
             factormonths = 4
         End If
@@ -1625,7 +1625,7 @@ Public Class Displayflow
             PanelAnTS.Width = PanelAnTSContainer.Width
             factorAn = (PanelAnTSContainer.Width - 100) / noYears
         Else
-            PanelAnTS.Width = 100 + 6 * noYears
+            PanelAnTS.Width = Panelantswidth
             factorAn = 6
         End If
     End Sub
@@ -1672,7 +1672,7 @@ Public Class Displayflow
             'calculate /variables dependent on size of panel, as they are used for drawing chart
             factorfdc = (PanelFDCContainer.Width - 100) / 16
         Else
-            PanelFDC.Width = 478
+            PanelFDC.Width = panelfdcwidth
             factorfdc = 23.625
         End If
     End Sub
