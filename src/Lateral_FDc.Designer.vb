@@ -47,7 +47,7 @@ Partial Class Lateral_FDc
         Me.GangaEnvironmentalFlowCalculatorHelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DisclaimerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutGangaEnvironmentalFlowCalculatorToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.GroupBoxsELECT_EMC = New System.Windows.Forms.GroupBox()
+        Me.GroupBoxSelectEMC = New System.Windows.Forms.GroupBox()
         Me.TextBoxF = New System.Windows.Forms.TextBox()
         Me.TextBoxE = New System.Windows.Forms.TextBox()
         Me.TextBoxD = New System.Windows.Forms.TextBox()
@@ -87,7 +87,7 @@ Partial Class Lateral_FDc
         Me.ToolTipLateralfdc = New System.Windows.Forms.ToolTip(Me.components)
         Me.SaveallDialog = New System.Windows.Forms.SaveFileDialog()
         Me.MenuStrip1.SuspendLayout()
-        Me.GroupBoxsELECT_EMC.SuspendLayout()
+        Me.GroupBoxSelectEMC.SuspendLayout()
         Me.PanelFDC_class.SuspendLayout()
         CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox6, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -167,38 +167,38 @@ Partial Class Lateral_FDc
         Me.AboutGangaEnvironmentalFlowCalculatorToolStripMenuItem.Size = New System.Drawing.Size(309, 22)
         Me.AboutGangaEnvironmentalFlowCalculatorToolStripMenuItem.Text = "About Ganga Environmental Flow Calculator"
         '
-        'GroupBoxsELECT_EMC
+        'GroupBoxSelectEMC
         '
-        Me.GroupBoxsELECT_EMC.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.GroupBoxSelectEMC.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.TextBoxF)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.TextBoxE)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.TextBoxD)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.TextBoxC)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.TextBoxB)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.TextBoxA)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.Label7)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.Label6)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.Label4)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.Label3)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.Label2)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.Label1)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.RadioButtonF)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.RadioButtonE)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.RadioButtonD)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.RadioButtonC)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.RadioButtonB)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.RadioButtonA)
-        Me.GroupBoxsELECT_EMC.Controls.Add(Me.Label5)
-        Me.GroupBoxsELECT_EMC.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.GroupBoxsELECT_EMC.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBoxsELECT_EMC.ForeColor = System.Drawing.Color.Teal
-        Me.GroupBoxsELECT_EMC.Location = New System.Drawing.Point(27, 45)
-        Me.GroupBoxsELECT_EMC.Name = "GroupBoxsELECT_EMC"
-        Me.GroupBoxsELECT_EMC.Size = New System.Drawing.Size(817, 238)
-        Me.GroupBoxsELECT_EMC.TabIndex = 20
-        Me.GroupBoxsELECT_EMC.TabStop = False
-        Me.GroupBoxsELECT_EMC.Text = "DEFAULT ENVIRONMENTAL MANAGEMENT CLASSES"
+        Me.GroupBoxSelectEMC.Controls.Add(Me.TextBoxF)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.TextBoxE)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.TextBoxD)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.TextBoxC)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.TextBoxB)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.TextBoxA)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.Label7)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.Label6)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.Label4)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.Label3)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.Label2)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.Label1)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.RadioButtonF)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.RadioButtonE)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.RadioButtonD)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.RadioButtonC)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.RadioButtonB)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.RadioButtonA)
+        Me.GroupBoxSelectEMC.Controls.Add(Me.Label5)
+        Me.GroupBoxSelectEMC.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.GroupBoxSelectEMC.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBoxSelectEMC.ForeColor = System.Drawing.Color.Teal
+        Me.GroupBoxSelectEMC.Location = New System.Drawing.Point(27, 45)
+        Me.GroupBoxSelectEMC.Name = "GroupBoxSelectEMC"
+        Me.GroupBoxSelectEMC.Size = New System.Drawing.Size(817, 238)
+        Me.GroupBoxSelectEMC.TabIndex = 20
+        Me.GroupBoxSelectEMC.TabStop = False
+        Me.GroupBoxSelectEMC.Text = "DEFAULT ENVIRONMENTAL MANAGEMENT CLASSES"
         '
         'TextBoxF
         '
@@ -636,7 +636,7 @@ Partial Class Lateral_FDc
         Me.Controls.Add(Me.DataGridView_classes)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.PanelFDC_class)
-        Me.Controls.Add(Me.GroupBoxsELECT_EMC)
+        Me.Controls.Add(Me.GroupBoxSelectEMC)
         Me.Controls.Add(Me.MenuStrip1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MainMenuStrip = Me.MenuStrip1
@@ -645,8 +645,8 @@ Partial Class Lateral_FDc
             "CLASSES"
         Me.MenuStrip1.ResumeLayout(False)
         Me.MenuStrip1.PerformLayout()
-        Me.GroupBoxsELECT_EMC.ResumeLayout(False)
-        Me.GroupBoxsELECT_EMC.PerformLayout()
+        Me.GroupBoxSelectEMC.ResumeLayout(False)
+        Me.GroupBoxSelectEMC.PerformLayout()
         Me.PanelFDC_class.ResumeLayout(False)
         Me.PanelFDC_class.PerformLayout()
         CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).EndInit()
@@ -664,7 +664,7 @@ Partial Class Lateral_FDc
     Friend WithEvents MainScreen_lateralMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents previous_Lateralmenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PreviousToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GroupBoxsELECT_EMC As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxSelectEMC As System.Windows.Forms.GroupBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents RadioButtonF As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButtonE As System.Windows.Forms.RadioButton

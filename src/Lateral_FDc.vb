@@ -252,13 +252,13 @@ Public Class Lateral_FDc
         Dim pen_crimson As New Pen(Color.Crimson, 1.5)
         ' All drawing below uses this origin, so points higher on the chart have more negative y.
         e.Graphics.TranslateTransform(75, transformHeightfdc)
-        Dim pen_zerolines As New Pen(Color.Silver, 0.1)
-        pen_zerolines.DashStyle = drawing2d.DashStyle.Dot
+        Dim pen_gridlines As New Pen(Color.Silver, 0.1)
+        pen_gridlines.DashStyle = drawing2d.DashStyle.Dot
         For i = 1 To Displayflow.noIntervals_fdc
-            e.Graphics.DrawLine(pen_zerolines, 0, -IntervalsFdc * i, chartlengthfdc, -IntervalsFdc * i)
+            e.Graphics.DrawLine(pen_gridlines, 0, -IntervalsFdc * i, chartlengthfdc, -IntervalsFdc * i)
         Next i
         For i = 1 To 16
-            e.Graphics.DrawLine(pen_zerolines, factorFdcClass * i, 0, factorFdcClass * i, -chartHeightfdc)
+            e.Graphics.DrawLine(pen_gridlines, factorFdcClass * i, 0, factorFdcClass * i, -chartHeightfdc)
         Next i
 
         Displayflow.Draw_axis(0, 0, chartlengthfdc, chartlengthfdc, 0, -chartHeightfdc, 0, -chartHeightfdc, e)
@@ -1057,8 +1057,8 @@ Public Class Lateral_FDc
         SaveallDialog.OverwritePrompt = True
         SaveallDialog.DefaultExt = "txt"
         SaveallDialog.Filter = "Text files (*.txt)|*.txt"
-        Dim DRPROStation As DialogResult = SaveallDialog.ShowDialog()
-        If DRPROStation = Windows.Forms.DialogResult.OK Then
+        Dim saveDialogResult As DialogResult = SaveallDialog.ShowDialog()
+        If saveDialogResult = Windows.Forms.DialogResult.OK Then
             Dim filename_1 As String = SaveallDialog.FileName
             If RadioButtonA.Checked = True Then
                 selectedColumn(2, filename_1)
@@ -1085,8 +1085,8 @@ Public Class Lateral_FDc
         SaveallDialog.OverwritePrompt = True
         SaveallDialog.DefaultExt = "txt"
         SaveallDialog.Filter = "Text files (*.txt)|*.txt"
-        Dim DRProStation As DialogResult = SaveallDialog.ShowDialog()
-        If DRProStation = Windows.Forms.DialogResult.OK Then
+        Dim saveDialogResult As DialogResult = SaveallDialog.ShowDialog()
+        If saveDialogResult = Windows.Forms.DialogResult.OK Then
             Dim tosaveString(16, 7) As Object
             Dim stringRef(7) As String
             Dim filename_2 As String = SaveallDialog.FileName

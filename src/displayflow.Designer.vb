@@ -49,7 +49,7 @@ Partial Class Displayflow
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.LabelSeasonalLegend3 = New System.Windows.Forms.Label()
-        Me.Label1SeasonalLegend4 = New System.Windows.Forms.Label()
+        Me.LabelSeasonalLegend4 = New System.Windows.Forms.Label()
         Me.Panel_labely_Seasonal = New System.Windows.Forms.Panel()
         Me.LabelSeasonal = New System.Windows.Forms.Label()
         Me.PanelFDC = New System.Windows.Forms.Panel()
@@ -233,7 +233,7 @@ Partial Class Displayflow
         Me.PanelSeasonal.Controls.Add(Me.PictureBox1)
         Me.PanelSeasonal.Controls.Add(Me.Label1)
         Me.PanelSeasonal.Controls.Add(Me.LabelSeasonalLegend3)
-        Me.PanelSeasonal.Controls.Add(Me.Label1SeasonalLegend4)
+        Me.PanelSeasonal.Controls.Add(Me.LabelSeasonalLegend4)
         Me.PanelSeasonal.Controls.Add(Me.Panel_labely_Seasonal)
         Me.PanelSeasonal.Controls.Add(Me.LabelSeasonal)
         Me.PanelSeasonal.Location = New System.Drawing.Point(550, 236)
@@ -319,15 +319,15 @@ Partial Class Displayflow
         Me.LabelSeasonalLegend3.TabIndex = 3
         Me.LabelSeasonalLegend3.Text = "Wettest Year"
         '
-        'Label1SeasonalLegend4
+        'LabelSeasonalLegend4
         '
-        Me.Label1SeasonalLegend4.AutoSize = True
-        Me.Label1SeasonalLegend4.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1SeasonalLegend4.Location = New System.Drawing.Point(21, 161)
-        Me.Label1SeasonalLegend4.Name = "Label1SeasonalLegend4"
-        Me.Label1SeasonalLegend4.Size = New System.Drawing.Size(41, 11)
-        Me.Label1SeasonalLegend4.TabIndex = 2
-        Me.Label1SeasonalLegend4.Text = "Average"
+        Me.LabelSeasonalLegend4.AutoSize = True
+        Me.LabelSeasonalLegend4.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelSeasonalLegend4.Location = New System.Drawing.Point(21, 161)
+        Me.LabelSeasonalLegend4.Name = "LabelSeasonalLegend4"
+        Me.LabelSeasonalLegend4.Size = New System.Drawing.Size(41, 11)
+        Me.LabelSeasonalLegend4.TabIndex = 2
+        Me.LabelSeasonalLegend4.Text = "Average"
         '
         'Panel_labely_Seasonal
         '
@@ -552,7 +552,7 @@ Partial Class Displayflow
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents LabelSeasonalLegend3 As System.Windows.Forms.Label
-    Friend WithEvents Label1SeasonalLegend4 As System.Windows.Forms.Label
+    Friend WithEvents LabelSeasonalLegend4 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents LabelSeasonalX As System.Windows.Forms.Label

@@ -962,14 +962,14 @@ Public Class Displayflow
         Dim yValue As Single
         Dim textToDisp As String
 
-        Dim pen_ytextFDC As Pen
-        pen_ytextFDC = New Pen(Color.Gray, 0.5)
+        Dim pen_ytext As Pen
+        pen_ytext = New Pen(Color.Gray, 0.5)
 
         Dim dispRect As Rectangle
-        Dim ytext_format_fdc As New StringFormat
+        Dim ytext_format As New StringFormat
 
-        ytext_format_fdc.Alignment = StringAlignment.Far
-        ytext_format_fdc.LineAlignment = StringAlignment.Near
+        ytext_format.Alignment = StringAlignment.Far
+        ytext_format.LineAlignment = StringAlignment.Near
 
         For index = 0 To noIntervals
             dispRect = New Rectangle(-55, (0 - index) * noPixels - 6, 45, 10)
@@ -984,8 +984,8 @@ Public Class Displayflow
             End If
 
 
-            e.Graphics.DrawString(textToDisp, font_ytext, Brushes.Black, dispRect, ytext_format_fdc)
-            e.Graphics.DrawLine(pen_ytextFDC, -2, (-noPixels) * index, 0, (-noPixels) * index)
+            e.Graphics.DrawString(textToDisp, font_ytext, Brushes.Black, dispRect, ytext_format)
+            e.Graphics.DrawLine(pen_ytext, -2, (-noPixels) * index, 0, (-noPixels) * index)
 
         Next
     End Sub
@@ -1043,18 +1043,18 @@ Public Class Displayflow
         Dim index As Integer
         Dim pointsAn(noYears - 1) As PointF
         Dim j As Integer
-        Dim SBGrey As SolidBrush
+        Dim sbCadetBlue As SolidBrush
 
         chart_Range_Find(MaxAn)
 
         Dim paneltsAnHeight As Single
-        Dim paneltsAnWidth As Single
+        Dim paneltsAnBaseY As Single
 
         paneltsAnHeight = PanelAnTS.Height - 46
         noPixels = paneltsAnHeight / noIntervals
 
         ' This is the base y (height less the 23 px margin), used for the translate below.
-        paneltsAnWidth = PanelAnTS.Height - 23
+        paneltsAnBaseY = PanelAnTS.Height - 23
 
         For j = 0 To noYears - 1
             pointsAn(j).X = j * factorAn
@@ -1068,9 +1068,9 @@ Public Class Displayflow
         Next
 
         Dim penaddAxisAn As New Pen(Color.Black, 1)
-        SBGrey = New SolidBrush(Color.CadetBlue)
+        sbCadetBlue = New SolidBrush(Color.CadetBlue)
 
-        e.Graphics.TranslateTransform(75, paneltsAnWidth)
+        e.Graphics.TranslateTransform(75, paneltsAnBaseY)
 
         Call GridlinesX(factorAn * noYears, e)
 
@@ -1080,7 +1080,7 @@ Public Class Displayflow
         Next
 
         For index = 1 To noYears - 1 Step 2
-            e.Graphics.FillRectangle(SBGrey, pointsAn(index).X, pointsAn(index).Y, factorAn, -pointsAn(index).Y)
+            e.Graphics.FillRectangle(sbCadetBlue, pointsAn(index).X, pointsAn(index).Y, factorAn, -pointsAn(index).Y)
         Next
 
         For index = 0 To noYears - 1
@@ -1213,8 +1213,8 @@ Public Class Displayflow
             pointsSeq(index).Y = monthlyAvgDis(index) * (-107 / chartRange)
         Next
         sbBlue = New SolidBrush(Color.LightSteelBlue)
-        pen_minYear = New Pen(Color.Teal, 1.5)
-        pen_maxYear = New Pen(Color.Crimson, 1.5)
+        pen_maxYear = New Pen(Color.Teal, 1.5)
+        pen_minYear = New Pen(Color.Crimson, 1.5)
         pen_avgBar = New Pen(Color.Black, 1)
 
         e.Graphics.TranslateTransform(75, 130)
@@ -1234,10 +1234,9 @@ Public Class Displayflow
 
         Next
 
-        ' This pairing matches the legend, not the pen names. Teal sits beside "Wettest Year" and
-        ' traces pointsMaxYear. Crimson sits beside "Driest Year" and traces pointsMinYear.
-        e.Graphics.DrawCurve(pen_maxYear, pointsMinYear, 0)
-        e.Graphics.DrawCurve(pen_minYear, pointsMaxYear, 0)
+        ' As in the legend, teal traces the wettest year and crimson the driest.
+        e.Graphics.DrawCurve(pen_minYear, pointsMinYear, 0)
+        e.Graphics.DrawCurve(pen_maxYear, pointsMaxYear, 0)
 
         Call Draw_axis(0, 0, 12 * 16, 12 * 16, 0, -107, 0, -107, e)
         Call yTextLabels(maxYearMax, e)
@@ -1340,7 +1339,7 @@ Public Class Displayflow
         e.Graphics.Clear(PanelFDC.BackColor)
         ' Sizes come from the container's client area: 39 px below the base and 23 px above the
         ' top. A 179 px container gives a 117 px plot with its base at y = 140.
-        Dim paneltsHeight As Single = PanelFDCContainer.ClientSize.Height - 62
+        Dim panelfdcHeight As Single = PanelFDCContainer.ClientSize.Height - 62
         Dim points(16) As PointF
         Dim pen_curve As Pen
         Dim font_xText As Font
@@ -1353,7 +1352,7 @@ Public Class Displayflow
         Dim format_text As StringFormat
         Dim format_text2 As StringFormat
         Dim pen_ytext As Pen
-        Dim paneltsBaseY As Single = PanelFDCContainer.ClientSize.Height - 39
+        Dim panelfdcBaseY As Single = PanelFDCContainer.ClientSize.Height - 39
 
 
         If FDCMax = 0 Then
@@ -1377,22 +1376,22 @@ Public Class Displayflow
 
 
         'adjust pixels
-        noPixels = paneltsHeight / noIntervals_fdc
+        noPixels = panelfdcHeight / noIntervals_fdc
 
         For i = 0 To 16
             points(i).X = i * factorfdc
             ' Heights are measured from chartMin_fdc, so the bottom gridline is the rounded
             ' minimum log, not 0.
-            points(i).Y = (seventeenDis(i) - chartMin_fdc) * (-paneltsHeight / chartRange_FDC)
+            points(i).Y = (seventeenDis(i) - chartMin_fdc) * (-panelfdcHeight / chartRange_FDC)
 
-            If points(i).Y < -paneltsHeight Then
-                points(i).Y = -paneltsHeight
+            If points(i).Y < -panelfdcHeight Then
+                points(i).Y = -panelfdcHeight
             End If
         Next
 
         pen_curve = New Pen(Color.Teal, 1.5)
 
-        e.Graphics.TranslateTransform(75, paneltsBaseY)
+        e.Graphics.TranslateTransform(75, panelfdcBaseY)
 
         'define gridlines
         Dim gridlineStyle As Pen = New Pen(Color.Silver, 0.1)
@@ -1408,10 +1407,10 @@ Public Class Displayflow
         'vertical gridlines
         For k = 1 To 16
             xpointval = k * factorfdc
-            e.Graphics.DrawLine(gridlineStyle, xpointval, 0, xpointval, -paneltsHeight)
+            e.Graphics.DrawLine(gridlineStyle, xpointval, 0, xpointval, -panelfdcHeight)
         Next
 
-        Call Draw_axis(0, 0, factorfdc * 16, factorfdc * 16, 0, -paneltsHeight, 0, -paneltsHeight, e)
+        Call Draw_axis(0, 0, factorfdc * 16, factorfdc * 16, 0, -panelfdcHeight, 0, -panelfdcHeight, e)
 
         e.Graphics.DrawCurve(pen_curve, points, 0)
 

@@ -25,7 +25,7 @@ Public Class modifiedFlow
                 modified.Add(i + 1, Lateral_FDc.modifiedArranged(i))
             End If
         Next
-        Dim checkedClass As RadioButton = Lateral_FDc.GroupBoxsELECT_EMC.Controls.OfType(Of RadioButton)().First(Function(r) r.Checked)
+        Dim checkedClass As RadioButton = Lateral_FDc.GroupBoxSelectEMC.Controls.OfType(Of RadioButton)().First(Function(r) r.Checked)
 
         pane.CurveList.Clear()
         pane.AddCurve("Natural", natural, Color.Teal, SymbolType.None)
