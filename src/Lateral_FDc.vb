@@ -736,7 +736,7 @@ Public Class Lateral_FDc
         For i As Integer = 0 To Displayflow.dataFdcCount - 1
             ' Puts each rate back at its original position, then caps it at
             ' Mainform.DischargeSingle for that position, so the modified flow never exceeds it.
-            modifiedArranged.SetValue(modifiedDisrate(i), modifiedPoints(i))
+            modifiedArranged(modifiedPoints(i)) = modifiedDisrate(i)
             If modifiedArranged(modifiedPoints(i)) > Mainform.DischargeSingle(modifiedPoints(i)) Then modifiedArranged(modifiedPoints(i)) = Mainform.DischargeSingle(modifiedPoints(i))
             ' A -9.9 in fdcDischarge is carried into the output unchanged, at the same index i.
             If Displayflow.fdcDischarge(i) = -9.9 Then

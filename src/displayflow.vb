@@ -378,7 +378,7 @@ Public Class Displayflow
             monthDays = noDays(modInt)
 
             ReDim Preserve fdcDischarge(index)
-            fdcDischarge.SetValue(Mainform.DischargeSingle(index), index)
+            fdcDischarge(index) = Mainform.DischargeSingle(index)
             'create original array first since no modification required – no data drop out
             ReDim Preserve originalFDC(index)
             ' Each month converts to MCM with its own day count. For example, 100 m3/s * 86400 *
@@ -390,7 +390,7 @@ Public Class Displayflow
             Else
                 dataFdcCount = dataFdcCount + 1
                 ReDim Preserve FDCArray(dataFdcCount - 1)
-                FDCArray.SetValue(originalFDC(index), dataFdcCount - 1)
+                FDCArray(dataFdcCount - 1) = originalFDC(index)
             End If
         Next
 
@@ -496,7 +496,7 @@ Public Class Displayflow
             If logcountlt0 <> 0 Then
                 ReDim Preserve below0Array(16)
                 For i = logcountgt0 To 16
-                    below0Array.SetValue(seventeenDis_lt0(i - logcountgt0), i)
+                    below0Array(i) = seventeenDis_lt0(i - logcountgt0)
                 Next
             End If
 
@@ -1251,29 +1251,29 @@ Public Class Displayflow
         ' from characters 4 and 5 of the first month string.
         For index = 0 To 11
             If Mainform.month(0).Substring(4, 2) = "01" Then
-                month_Year.SetValue(month_Year1(index), index)
+                month_Year(index) = month_Year1(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "02" Then
-                month_Year.SetValue(month_Year2(index), index)
+                month_Year(index) = month_Year2(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "03" Then
-                month_Year.SetValue(month_Year3(index), index)
+                month_Year(index) = month_Year3(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "04" Then
-                month_Year.SetValue(month_Year4(index), index)
+                month_Year(index) = month_Year4(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "05" Then
-                month_Year.SetValue(month_Year5(index), index)
+                month_Year(index) = month_Year5(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "06" Then
-                month_Year.SetValue(month_Year6(index), index)
+                month_Year(index) = month_Year6(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "07" Then
-                month_Year.SetValue(month_Year7(index), index)
+                month_Year(index) = month_Year7(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "08" Then
-                month_Year.SetValue(month_Year8(index), index)
+                month_Year(index) = month_Year8(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "09" Then
-                month_Year.SetValue(month_Year9(index), index)
+                month_Year(index) = month_Year9(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "10" Then
-                month_Year.SetValue(month_Year10(index), index)
+                month_Year(index) = month_Year10(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "11" Then
-                month_Year.SetValue(month_Year11(index), index)
+                month_Year(index) = month_Year11(index)
             ElseIf Mainform.month(0).Substring(4, 2) = "12" Then
-                month_Year.SetValue(month_Year12(index), index)
+                month_Year(index) = month_Year12(index)
             End If
         Next
 
